@@ -241,7 +241,7 @@ Public Class frmHaupt
                     End If
 
                     Dim Formatiert As Boolean = SetDataGridViewColorsFormats(DataGridView1, Color.White, Color.FromArgb(19, 46, 53), True)
-                    Call DoubleBuffered(DataGridView1, True)
+                    Call mdlVariablenUndFunktionen.DoubleBuffered(DataGridView1, True)
 
 
                     SaveMenu.ToolTipText = tbxSavePath.Text
