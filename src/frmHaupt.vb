@@ -723,7 +723,7 @@ Abbruch:
     ''' Clicked True writes the file first. Either way the references are released and End stops the
     ''' process, so the form is never disposed normally.
     ''' </summary>
-    Private Sub frmHaupt_Closing(sender As Object, e As FormClosingEventArgs) Handles Me.Closing
+    Private Sub frmHaupt_Closing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
             Select Case Clicked
                 Case False
