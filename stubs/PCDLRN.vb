@@ -42,11 +42,6 @@ Namespace Hexagon.Metrology.PCDLRN.Interop.PCDLRN
     Public Class Commands
         Private ReadOnly Befehle As New List(Of Command)
 
-        ''' <summary>
-        ''' The command after which new commands would be inserted.
-        ''' </summary>
-        Private Einfuegepunkt As Command
-
         Public Sub Add(Befehl As Command)
             Befehle.Add(Befehl)
         End Sub
@@ -61,8 +56,10 @@ Namespace Hexagon.Metrology.PCDLRN.Interop.PCDLRN
             Return Befehle(Index - 1)
         End Function
 
+        ''' <summary>
+        ''' Nothing here inserts commands, so the insertion point is not kept.
+        ''' </summary>
         Public Sub InsertionPointAfter(Befehl As Command)
-            Einfuegepunkt = Befehl
         End Sub
     End Class
 
