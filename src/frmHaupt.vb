@@ -7,8 +7,8 @@ Public Class frmHaupt
     Dim PCD_Cmd As PCDLRN.Command
 
     ''' <summary>
-    ''' Filled by ReadPcdCommands in command order and indexed in WerteSchreiben by FID position in
-    ''' the .dev file.
+    ''' Filled by ReadPcdCommands in command order. WerteSchreiben looks up each .dev block's FID in
+    ''' it.
     ''' </summary>
     Dim MyMMs As List(Of MMParameter)
 
@@ -183,7 +183,7 @@ Public Class frmHaupt
                             SilentMode = True 'Dann gibt es den SilentMode
                         End If
 
-                        Select Case Parameterliste(1).Trim.ToLower
+                        Select Case If(Parameterliste.Length > 1, Parameterliste(1), "").Trim.ToLower
 
                             Case "a"
                                 SilentMode = True
@@ -446,18 +446,18 @@ LizenzAbbruch:
     ''' The comparison ignores case. The index is returned as a string and parsed back by the
     ''' caller.
     ''' </summary>
-    Private Function MyFIndex(ByVal MyZaehlerList As List(Of ZaehlerParameter), ByVal MyFid As String) As String 'Bekommt eine Liste und eine FID - Index wird Zurückgegeben - Wichtig, um die Parameter aus einer neuen Liste (ABW_X...K) auszulesen und zu übernehmen
+    Private Function MyFIndex(ByVal MyMMList As List(Of MMParameter), ByVal MyFid As String) As String 'Bekommt eine Liste und eine FID - Index wird Zurückgegeben - Wichtig, um die Parameter aus einer neuen Liste (ABW_X...K) auszulesen und zu übernehmen
         Try
-            For Index = 0 To (MyZaehlerList.Count - 1) 'Durch alle Elemente der Liste springen
-                If MyZaehlerList(Index).FID.ToUpper = MyFid.ToUpper Then 'Wenn die Liste die FID enthält 
+            For Index = 0 To (MyMMList.Count - 1) 'Durch alle Elemente der Liste springen
+                If MyMMList(Index).ConstRefID.ToUpper = MyFid.ToUpper Then 'Wenn die Liste die FID enthält 
                     Return CStr(Index) 'wird der Indexwert zurückgegeben, damit später der X, Y, Z, I, J, K aus MyMMs an der richtigen Stelle übergeben werden
                 End If
             Next
         Catch ex As Exception
             WriteErrorMessage(ex)
         End Try
-        ' Reached both when the FID is missing and on an error, and both give index 0.
-        Return CStr(0)
+        ' Reached both when the FID is missing and on an error, and both give index -1.
+        Return CStr(-1)
     End Function
 
     Private Function MyCounter(ByVal MyZaehlerList As List(Of ZaehlerParameter), ByVal MyFid As String) As Integer 'Bekommt eine Liste und eine FID - Zähler wird Zurückgegeben
@@ -602,7 +602,7 @@ LizenzAbbruch:
     ''' <summary>
     ''' Writes the deviations. With no previous lines, a new file is created with header, geometry
     ''' and counter 1. Otherwise the old lines are copied and one new "20" row is added per feature
-    ''' block.
+    ''' block whose FID is still in the part program.
     ''' </summary>
     Private Function WerteSchreiben() As Boolean
         Try
@@ -684,7 +684,9 @@ LizenzAbbruch:
 
                         If FlagMM = True Then
                             ' Holen der Parameter hinter 20\Counter\X\Y\Z aus MyMMs Folgende Abfrage = Sucht die FID und gibt den Index aus
-                            Dim myFIDpos As Integer = CInt(MyFIndex(CounterList, myFID))
+                            Dim myFIDpos As Integer = CInt(MyFIndex(MyMMs, myFID))
+                            ' A block whose FID is no longer in the part program stays as it is.
+                            If myFIDpos < 0 Then Continue For
 
                             ' This removes the separator that was just copied from FileList. The
                             ' new "20" row goes in its place, and the separator is added back

@@ -82,8 +82,10 @@ Module mdlVariablenUndFunktionen
 
         Dim StrMessage As String = (ex.Message + StrackTrace).Replace(vbCrLf, "; ")
 
-        ' A TopMost owner keeps the message above other windows.
-        MessageBox.Show(New Form With {.TopMost = True}, StrMessage, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        ' A TopMost owner keeps the message above other windows. It is disposed once the message is closed.
+        Using OwnerForm As New Form With {.TopMost = True}
+            MessageBox.Show(OwnerForm, StrMessage, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Using
 
         ' exception to a file?
         Dim exceptionfileNamepath As New IO.FileInfo(IO.Path.Combine(FolderAllUserSettings, "Debug.txt"))

@@ -36,19 +36,24 @@ Public Class SchreibenTest
                       "20" & vbTab & "1" & vbTab & "0.10000" & vbTab & "0.25000" & vbTab & "-0.00200", Trenner}, Schreiben())
     End Sub
 
+    ''' <summary>
+    ''' Die Blöcke stehen in anderer Reihenfolge als im Teileprogramm, und ENTFERNT ist nicht mehr darin:
+    ''' jeder Block bekommt die Werte seiner FID, ENTFERNT bleibt wie er ist.
+    ''' </summary>
     <Fact>
     Public Sub WerteSchreiben_haengt_an_jeden_Block_eine_Zeile_mit_dem_naechsten_Zaehler()
         Dim Alt As New List(Of String) From {"30" & vbTab & "MM", Trenner,
+            "10" & vbTab & "P2", "11" & vbTab & "0" & vbTab & "1" & vbTab & "- 1",
+            "20" & vbTab & "1" & vbTab & "0.05000" & vbTab & "0.00000" & vbTab & "0.00000", Trenner,
+            "10" & vbTab & "ENTFERNT", "20" & vbTab & "1" & vbTab & "0.07000" & vbTab & "0.00000" & vbTab & "0.00000", Trenner,
             "10" & vbTab & "P1", "11" & vbTab & "0" & vbTab & "1" & vbTab & "- 1",
             "20" & vbTab & "1" & vbTab & "0.01000" & vbTab & "0.00000" & vbTab & "0.00000",
             "20" & vbTab & "2" & vbTab & "0.02000" & vbTab & "0.00000" & vbTab & "0.00000",
-            "20" & vbTab & "3" & vbTab & "0.03000" & vbTab & "0.00000" & vbTab & "0.00000", Trenner,
-            "10" & vbTab & "P2", "11" & vbTab & "0" & vbTab & "1" & vbTab & "- 1",
-            "20" & vbTab & "1" & vbTab & "0.05000" & vbTab & "0.00000" & vbTab & "0.00000", Trenner}
+            "20" & vbTab & "3" & vbTab & "0.03000" & vbTab & "0.00000" & vbTab & "0.00000", Trenner}
         IO.File.WriteAllLines(Pfad & ".dev", Alt)
         Dim Erwartet As New List(Of String)(Alt)
-        Erwartet.Insert(11, "20" & vbTab & "2" & vbTab & "0.10000" & vbTab & "0.25000" & vbTab & "-0.00200")
-        Erwartet.Insert(7, "20" & vbTab & "4" & vbTab & "0.01200" & vbTab & "-0.50000" & vbTab & "-0.05000")
+        Erwartet.Insert(14, "20" & vbTab & "4" & vbTab & "0.01200" & vbTab & "-0.50000" & vbTab & "-0.05000")
+        Erwartet.Insert(5, "20" & vbTab & "2" & vbTab & "0.10000" & vbTab & "0.25000" & vbTab & "-0.00200")
 
         Assert.Equal(Erwartet, Schreiben())
     End Sub
