@@ -166,8 +166,7 @@ Public Class frmHaupt
 
                     Path = System.IO.Path.Combine(Path1:=IO.Path.GetDirectoryName(PCD_Part.FullName), Path2:=IO.Path.GetFileNameWithoutExtension(PCD_Part.FullName))
 
-                    Dim CmdArgs As String = ""
-                    CmdArgs = Command().ToString
+                    Dim CmdArgs As String = Command()
 
                     If Not CmdArgs.Trim = "" Then
                         Dim Parameterliste() As String
@@ -176,7 +175,7 @@ Public Class frmHaupt
                         ' silent. If the second field is "a", the run is also silent and the third
                         ' field is the output path. Otherwise the second field is the path.
                         ' Example: "a|a|C:\out\part" gives a silent run with Path "C:\out\part".
-                        Parameterliste = CmdArgs.Split(CChar("|"))
+                        Parameterliste = CmdArgs.Split("|"c)
 
 
                         If Parameterliste(0).Trim.ToLower = "a" Then 'schnittstelle wird aus dem Batch aufgerufen
@@ -225,7 +224,7 @@ Public Class frmHaupt
                     ' LastFile.txt is overwritten on every start and holds only the current .dev
                     ' path.
                     FileOpen(1, System.IO.Path.Combine(Path1:=FolderAllUserSettings, Path2:="LastFile.txt"), OpenMode.Output)
-                    PrintLine(1, Path & ".dev".ToString)
+                    PrintLine(1, Path & ".dev")
                     FileClose(1)
 
                     FileList = New List(Of String)
@@ -443,21 +442,20 @@ LizenzAbbruch:
     End Function
 
     ''' <summary>
-    ''' The comparison ignores case. The index is returned as a string and parsed back by the
-    ''' caller.
+    ''' The comparison ignores case.
     ''' </summary>
-    Private Function MyFIndex(ByVal MyMMList As List(Of MMParameter), ByVal MyFid As String) As String 'Bekommt eine Liste und eine FID - Index wird Zurückgegeben - Wichtig, um die Parameter aus einer neuen Liste (ABW_X...K) auszulesen und zu übernehmen
+    Private Function MyFIndex(ByVal MyMMList As List(Of MMParameter), ByVal MyFid As String) As Integer 'Bekommt eine Liste und eine FID - Index wird Zurückgegeben - Wichtig, um die Parameter aus einer neuen Liste (ABW_X...K) auszulesen und zu übernehmen
         Try
             For Index = 0 To (MyMMList.Count - 1) 'Durch alle Elemente der Liste springen
                 If MyMMList(Index).ConstRefID.ToUpper = MyFid.ToUpper Then 'Wenn die Liste die FID enthält 
-                    Return CStr(Index) 'wird der Indexwert zurückgegeben, damit später der X, Y, Z, I, J, K aus MyMMs an der richtigen Stelle übergeben werden
+                    Return Index 'wird der Indexwert zurückgegeben, damit später der X, Y, Z, I, J, K aus MyMMs an der richtigen Stelle übergeben werden
                 End If
             Next
         Catch ex As Exception
             WriteErrorMessage(ex)
         End Try
         ' Reached both when the FID is missing and on an error, and both give index -1.
-        Return CStr(-1)
+        Return -1
     End Function
 
     Private Function MyCounter(ByVal MyZaehlerList As List(Of ZaehlerParameter), ByVal MyFid As String) As Integer 'Bekommt eine Liste und eine FID - Zähler wird Zurückgegeben
@@ -684,7 +682,7 @@ LizenzAbbruch:
 
                         If FlagMM = True Then
                             ' Holen der Parameter hinter 20\Counter\X\Y\Z aus MyMMs Folgende Abfrage = Sucht die FID und gibt den Index aus
-                            Dim myFIDpos As Integer = CInt(MyFIndex(MyMMs, myFID))
+                            Dim myFIDpos As Integer = MyFIndex(MyMMs, myFID)
                             ' A block whose FID is no longer in the part program stays as it is.
                             If myFIDpos < 0 Then Continue For
 

@@ -5,7 +5,7 @@ Module mdlVariablenUndFunktionen
     ''' <summary>
     ''' Shared settings folder under the public Documents folder, always ending with a backslash.
     ''' </summary>
-    Public FolderAllUserSettings As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonDocuments).ToString() &
+    Public FolderAllUserSettings As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonDocuments) &
         "\Hexagon\" & My.Application.Info.AssemblyName & "\"
     Public APPPath As String
 
@@ -72,8 +72,8 @@ Module mdlVariablenUndFunktionen
 
     <Diagnostics.DebuggerStepThroughAttribute()>
     Sub WriteErrorMessage(ex As Exception)
-        Dim ErrText As String = Format(Today, "dd.MM.yyyy").ToString() & " " & Format(TimeOfDay, "HH:mm:ss").ToString()
-        Dim StrackTrace As String = ex.StackTrace.ToString()
+        Dim ErrText As String = Format(Today, "dd.MM.yyyy") & " " & Format(TimeOfDay, "HH:mm:ss")
+        Dim StrackTrace As String = ex.StackTrace
         If StrackTrace.Contains("\") = True Then
             ' Keeps only the text after the last backslash, which is the file name and line of the
             ' innermost frame.
