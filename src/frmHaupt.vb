@@ -239,7 +239,7 @@ Public Class frmHaupt
                         FileClose(1) 'Abschluss der Datei
                     End If
 
-                    Dim Formatiert As Boolean = SetDataGridViewColorsFormats(DataGridView1, Color.White, Color.FromArgb(19, 46, 53), True)
+                    Call SetDataGridViewColorsFormats(DataGridView1, Color.White, Color.FromArgb(19, 46, 53), True)
                     Call mdlVariablenUndFunktionen.DoubleBuffered(DataGridView1, True)
 
 
@@ -591,7 +591,7 @@ LizenzAbbruch:
 
     Private Sub frmHaupt_DoubleClick(sender As Object, e As EventArgs) Handles Me.DoubleClick
         Try
-            Dim DatenEinlesen = ShowLicenseData()
+            Call ShowLicenseData()
         Catch ex As Exception
             Call WriteErrorMessage(ex)
         End Try
@@ -810,60 +810,59 @@ Abbruch:
     Private Sub MenuLanguage_Click(ByVal sender As Object, ByVal e As EventArgs)
         Try
             Dim MenuLanguageItem As ToolStripMenuItem = DirectCast(sender, ToolStripMenuItem)
-            Dim Success As Boolean
             ' The item name picks the language saved in the settings. An unmatched name changes
             ' nothing.
             Select Case MenuLanguageItem.Name
                 Case "MenuGerman"
-                    Success = ChangeLanguages("German")
+                    Call ChangeLanguages("German")
 
                 Case "MenuEnglish"
-                    Success = ChangeLanguages("English")
+                    Call ChangeLanguages("English")
 
                 Case "MenuChineseSimplified"
-                    Success = ChangeLanguages("Chinese Simplified")
+                    Call ChangeLanguages("Chinese Simplified")
 
                 Case "MenuTraditionalChinese"
-                    Success = ChangeLanguages("Traditional Chinese")
+                    Call ChangeLanguages("Traditional Chinese")
 
                 Case "MenuCzech"
-                    Success = ChangeLanguages("Czech")
+                    Call ChangeLanguages("Czech")
 
                 Case "MenuDutch"
-                    Success = ChangeLanguages("Dutch")
+                    Call ChangeLanguages("Dutch")
 
                 Case "MenuFrench"
-                    Success = ChangeLanguages("French")
+                    Call ChangeLanguages("French")
 
                 Case "MenuHungarian"
-                    Success = ChangeLanguages("Hungarian")
+                    Call ChangeLanguages("Hungarian")
 
                 Case "MenuItalian"
-                    Success = ChangeLanguages("Italian")
+                    Call ChangeLanguages("Italian")
 
                 Case "MenuJapanese"
-                    Success = ChangeLanguages("Japanese")
+                    Call ChangeLanguages("Japanese")
 
                 Case "MenuKorean"
-                    Success = ChangeLanguages("Korean")
+                    Call ChangeLanguages("Korean")
 
                 Case "MenuPolish"
-                    Success = ChangeLanguages("Polish")
+                    Call ChangeLanguages("Polish")
 
                 Case "MenuPortuguese"
-                    Success = ChangeLanguages("Portuguese")
+                    Call ChangeLanguages("Portuguese")
 
                 Case "MenuRussian"
-                    Success = ChangeLanguages("Russian")
+                    Call ChangeLanguages("Russian")
 
                 Case "MenuSpanish"
-                    Success = ChangeLanguages("Spanish")
+                    Call ChangeLanguages("Spanish")
 
                 Case "MenuSwedish"
-                    Success = ChangeLanguages("Swedish")
+                    Call ChangeLanguages("Swedish")
 
                 Case "MenuTurkish"
-                    Success = ChangeLanguages("Turkish")
+                    Call ChangeLanguages("Turkish")
             End Select
         Catch ex As Exception
             WriteErrorMessage(ex)

@@ -59,7 +59,6 @@ Module mdlSprache
                     Dim clFiles As New Engine.Files()
                     Dim SplitText() As String = Nothing
                     DateiText = clFiles.ReadUTF8File(FolderAllUserSettings, IO.Path.Combine(PathDst, "resource.dll"))
-                    ReDim SplitText(0 To Split(DateiText, vbCrLf).Length - 1)
                     SplitText = Split(DateiText, vbCrLf)
                     For i As Integer = 0 To (SplitText.Count - 1)
                         ZeilenText = SplitText(i)
