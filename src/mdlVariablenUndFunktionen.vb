@@ -73,14 +73,14 @@ Module mdlVariablenUndFunktionen
     <Diagnostics.DebuggerStepThroughAttribute()>
     Sub WriteErrorMessage(ex As Exception)
         Dim ErrText As String = Format(Today, "dd.MM.yyyy") & " " & Format(TimeOfDay, "HH:mm:ss")
-        Dim StrackTrace As String = ex.StackTrace
-        If StrackTrace.Contains("\") = True Then
+        Dim StrStackTrace As String = ex.StackTrace
+        If StrStackTrace.Contains("\") = True Then
             ' Keeps only the text after the last backslash, which is the file name and line of the
             ' innermost frame.
-            StrackTrace = (" (" & StrackTrace.Remove(0, StrackTrace.LastIndexOf("\"c) + 1) & ")").Replace(vbCrLf, "")
+            StrStackTrace = (" (" & StrStackTrace.Remove(0, StrStackTrace.LastIndexOf("\"c) + 1) & ")").Replace(vbCrLf, "")
         End If
 
-        Dim StrMessage As String = (ex.Message + StrackTrace).Replace(vbCrLf, "; ")
+        Dim StrMessage As String = (ex.Message + StrStackTrace).Replace(vbCrLf, "; ")
 
         ' A TopMost owner keeps the message above other windows. It is disposed once the message is closed.
         Using OwnerForm As New Form With {.TopMost = True}
